@@ -106,7 +106,14 @@ Public Class Form1
                 readfile.Close()
             End If
             If File.Exists(cihaznogoster.path & "cihazno.txt") Then
-                cihaznogoster.b(txtcihazno)
+                cihaznogoster.cihazNoOku(txtcihazno)
+            End If
+            ' merkez.txt, when present, gives the central server's "host,port" in place of the
+            ' fixed address in connMerkez.
+            If File.Exists(cihaznogoster.path & "merkez.txt") Then
+                Dim readfile As New StreamReader(cihaznogoster.path & "merkez.txt")
+                cihaznogoster.connMerkez.ConnectionString = Replace(cihaznogoster.connMerkez.ConnectionString, "203.0.113.10,9422", readfile.ReadLine())
+                readfile.Close()
             End If
             ' The RDA connection string is rebuilt from whatever serverip and databasename hold
             ' after loading. It is used for all Push, Pull and SubmitSql calls.
@@ -360,7 +367,12 @@ bekle:
         verilerigonder(0)
     End Sub
 
-    Private Sub Form1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Closing the main form ends Application.Run and with it the program.
+        Me.Close()
+    End Sub
+
+    Private Sub Form1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp, btnisemri.KeyUp, Button4.KeyUp, Button5.KeyUp, Button3.KeyUp, Button6.KeyUp
         ' Key codes 48–51 are the digit keys 0–3 on the main keypad.
         If e.KeyValue = 49 Then
             Dim frm As New Form5
@@ -436,7 +448,7 @@ bekle:
             writer_two.WriteLine(txtcihazno.Text)
             writer_two.Flush()
             writer_two.Close()
-            cihaznogoster.b(txtcihazno)
+            cihaznogoster.cihazNoOku(txtcihazno)
 
             Dim writer_three As StreamWriter
             writer_three = IO.File.CreateText(cihaznogoster.path & "database.txt")

@@ -58,7 +58,7 @@ Public Class Form5
             Else
                 ' The order number and plate are stored before this form is created, since it is
                 ' given no arguments.
-                Dim src As New IsEmriDetay
+                Dim src As New Frm_Isemri
                 src.Show()
             End If
         End If
@@ -66,11 +66,13 @@ Public Class Form5
 
     Private Sub txtmodelnoara_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtmodelnoara.KeyPress
         If Asc(e.KeyChar) = 13 Then
+            goruntule.isemriaraRemote(txtisemrinoara, txtplakanoara, txtmodelnoara, DataGrid1)
         End If
     End Sub
 
     Private Sub txtisemrinoara_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtisemrinoara.KeyPress
         If Asc(e.KeyChar) = 13 Then
+            goruntule.isemriaraRemote(txtisemrinoara, txtplakanoara, txtmodelnoara, DataGrid1)
         End If
         Me.txtisemrinoara.Focus()
     End Sub
@@ -84,6 +86,7 @@ Public Class Form5
 
     Private Sub txtplakanoara_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtplakanoara.KeyPress
         If Asc(e.KeyChar) = 13 Then
+            goruntule.isemriaraRemote(txtisemrinoara, txtplakanoara, txtmodelnoara, DataGrid1)
         End If
     End Sub
 End Class

@@ -38,7 +38,7 @@ Public cihazno As String
     Private Sub btnkaydet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnkaydet.Click
 
         If txtbelge_no.Text <> "" And txtbarkod_no.Text <> "" Then
-
+            bankasatis.islemlerRemote(txtbelge_no, txtbarkod_no, txtmiktar, "BS", txtalisadet, txtstok_Adi, txtraf_yeri, 0)
         End If
     End Sub
 
@@ -51,7 +51,7 @@ Public cihazno As String
     Private Sub txtmiktar_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtmiktar.KeyPress
         If Asc(e.KeyChar) = Keys.Enter Then
             If Me.txtbelge_no.Text <> "" And Me.txtbarkod_no.Text <> "" Then
-
+                bankasatis.islemlerRemote(txtbelge_no, txtbarkod_no, txtmiktar, "BS", txtalisadet, txtstok_Adi, txtraf_yeri, 0)
             End If
         End If
     End Sub

@@ -654,5 +654,12 @@ Public Class Stok
 
         Next
     End Sub
+
+    ''' <summary>
+    ''' For the errors that are not SqlCeException (SqlClient's, a missing row): shows the message.
+    ''' </summary>
+    Public Sub ShowErrors(ByVal e As Exception)
+        MessageBox.Show(e.Message)
+    End Sub
 End Class
 End Namespace
