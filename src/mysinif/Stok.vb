@@ -508,8 +508,8 @@ Public Class Stok
                 connRemote.Close()
 
                 If packageLine Is Nothing Then
-                    siraNo = siranoalRemote()
                     If connRemote.State = ConnectionState.Closed Then connRemote.Open()
+                    siraNo = siranoalRemote()
                     cmdRemote = New SqlClient.SqlCommand("INSERT INTO ISLEMLER (SIRA_NO,TIP,BELGE_NO,STOK_KOD,MIKTAR,TARIH,CIHAZ_NO)" _
                                  & " values (@SIRA_NO,@TIP,@BELGE_NO,@STOK_KOD" _
                                  & ",@MIKTAR,getdate(),@CIHAZ_NO)", connRemote)
