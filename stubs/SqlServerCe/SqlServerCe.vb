@@ -3,9 +3,7 @@
 ' RDA's IIS agent at InternetUrl is not rebuilt: Pull, Push and SubmitSql go straight to the SQL
 ' Server named in the RDA connection string (Provider=SqlOleDb;data source=...;database=...;uid=...;)
 ' with System.Data.SqlClient. Only the members that the program calls are here.
-Imports System.Collections.Generic
 Imports System.Collections.ObjectModel
-Imports System.Data
 Imports System.Data.Common
 Imports System.Data.SqlClient
 Imports Mono.Data.Sqlite
