@@ -15,4 +15,6 @@ mkdir -p "$data"
 mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe "$port" stubs/SqlServer/data.db &
 server=$!
 trap 'kill $server' EXIT
+# The forms' Tahoma, from Debian's fonts-wine: fonts.conf adds its folder to the system's fonts.
+export FONTCONFIG_FILE="$PWD/fonts.conf"
 MONO_IOMAP=all mono src/bin/Debug/net48/BarkodCE.exe
