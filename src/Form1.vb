@@ -255,10 +255,11 @@ bekle:
                 End If
             Else
                 ' If db.sdf is missing there is nothing to push. The tables are pulled first, and
-                ' the method then calls itself with 1 so the second pass skips the confirmation.
+                ' the method then calls itself with 1 so the second pass skips the confirmation;
+                ' when the user declined the pull there is no db.sdf and the sync ends here.
                 verilerial()
                 durum2 = 1
-                verilerigonder(1)
+                If System.IO.File.Exists(cihaznogoster.path & "db.sdf") Then verilerigonder(1)
             End If
         Catch ex As Exception
             MsgBox(ex.Message)

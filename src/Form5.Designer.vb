@@ -36,6 +36,7 @@ Partial Public Class Form5
         Me.DataGrid1.BackgroundColor = System.Drawing.Color.FromArgb(CType(128, Byte), CType(128, Byte), CType(128, Byte))
         Me.DataGrid1.Location = New System.Drawing.Point(0, 40)
         Me.DataGrid1.Name = "DataGrid1"
+        Me.DataGrid1.ReadOnly = True
         Me.DataGrid1.SelectionBackColor = System.Drawing.Color.GreenYellow
         Me.DataGrid1.SelectionForeColor = System.Drawing.Color.Black
         Me.DataGrid1.Size = New System.Drawing.Size(236, 192)

@@ -44,6 +44,7 @@ Public cihazno As String
 
     Private Sub txtbarkod_no_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtbarkod_no.KeyPress
         If Asc(e.KeyChar) = Keys.Enter Then
+            GetScanData()
             txtmiktar.Focus()
         End If
     End Sub

@@ -176,6 +176,7 @@ Partial Class Frm_Isemri
         Me.DataGrid1.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.DataGrid1.Location = New System.Drawing.Point(0, 120)
         Me.DataGrid1.Name = "DataGrid1"
+        Me.DataGrid1.ReadOnly = True
         Me.DataGrid1.SelectionBackColor = System.Drawing.Color.GreenYellow
         Me.DataGrid1.SelectionForeColor = System.Drawing.Color.Black
         Me.DataGrid1.Size = New System.Drawing.Size(240, 144)

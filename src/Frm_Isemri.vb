@@ -120,8 +120,8 @@ Public Class Frm_Isemri
         End If
         Dim stokno_colindex As Integer = getDataGridColumnNumber(DataGrid1.TableStyles(0), "STOK_KOD_NO")
         Dim sirano_colindex As Integer = getDataGridColumnNumber(DataGrid1.TableStyles(0), "SIRANO")
-        Dim stokno As String = DataGrid1.Item(selectedrowindex, stokno_colindex)
-        Dim sirano As Integer = DataGrid1.Item(selectedrowindex, sirano_colindex)
+        Dim stokno As String = DataGrid1.Item(selectedrowindex, stokno_colindex) & ""
+        Dim sirano As Integer = Val(DataGrid1.Item(selectedrowindex, sirano_colindex) & "")
 
         Label6.Text = sirano.ToString + ":" + stokno
     End Sub
@@ -155,8 +155,8 @@ Public Class Frm_Isemri
         End If
         Dim stokno_colindex As Integer = getDataGridColumnNumber(DataGrid1.TableStyles(0), "STOK_KOD_NO")
         Dim sirano_colindex As Integer = getDataGridColumnNumber(DataGrid1.TableStyles(0), "SIRANO")
-        Dim stokno As String = DataGrid1.Item(selectedrowindex, stokno_colindex)
-        Dim sirano As Integer = DataGrid1.Item(selectedrowindex, sirano_colindex)
+        Dim stokno As String = DataGrid1.Item(selectedrowindex, stokno_colindex) & ""
+        Dim sirano As Integer = Val(DataGrid1.Item(selectedrowindex, sirano_colindex) & "")
         ' A delete needs a document number, a stock code and a row number above zero.
         If txtbelge_no.Text <> "" And stokno <> "" And sirano > 0 Then
             Dim st As String

@@ -32,6 +32,40 @@ Public Class IsEmriTest
     End Sub
 
     <Fact>
+    Public Sub Work_order_mistakes_get_the_codes_answer_and_a_known_order_loads_after_an_unknown_one()
+        AnaEkran()
+        Dim ekran As New Frm_Isemri
+        ekran.Show()
+        ekran.txtbelge_no.Text = "IE9999"
+        Tus(ekran.txtbelge_no, Keys.Enter)
+        Application.DoEvents()
+        Assert.Equal(0, ekran.DataGrid1.VisibleRowCount)
+        ekran.DataGrid1.Focus()
+        Tikla(ekran.DataGrid1)
+        Assert.Equal({"İş Emri/Kalem mevcut değil"}, Kutular(AddressOf ekran.Button3.PerformClick))
+        ekran.txtbelge_no.Focus()
+        Application.DoEvents()
+        ekran.txtbelge_no.Text = "IE1001"
+        Assert.Empty(Kutular(Sub() Tus(ekran.txtbelge_no, Keys.Enter)))
+        Assert.Equal({"1001 2 2 FREN BALATASI ÖN 1", "1002 1 0 YAĞ FİLTRESİ 2"}, Satirlar(ekran.DataGrid1))
+        ekran.DataGrid1.CurrentRowIndex = 1
+        Tikla(ekran.DataGrid1)
+        Assert.Equal("2:1002", ekran.Label6.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Work_order_list_opens_nothing_when_the_search_finds_nothing()
+        AnaEkran()
+        Dim ekran As New Form5
+        ekran.Show()
+        ekran.txtisemrinoara.Text = "IEX"
+        Tus(ekran.txtisemrinoara, Keys.Enter)
+        Assert.Empty(Kutular(AddressOf ekran.btndetay.PerformClick))
+        Assert.Empty(Kutular(AddressOf ekran.btnyeni.PerformClick))
+        Assert.Null(Acik(Of Frm_Isemri)())
+    End Sub
+
+    <Fact>
     Public Sub Work_order_list_searches_on_Enter_and_opens_the_detail()
         AnaEkran()
         Dim ekran As New Form5

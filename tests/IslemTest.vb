@@ -9,23 +9,25 @@ Public Class IslemTest
     End Function
 
     <Fact>
-    Public Sub Bank_sale_saves_a_BS_line_and_adds_to_it_but_not_without_a_document()
+    Public Sub Bank_sale_looks_the_barcode_up_saves_a_BS_line_and_adds_to_it_but_not_without_a_document()
         AnaEkran("61")
         Dim ekran As New Frm_BankaSatis
         ekran.Show()
-        ekran.txtbarkod_no.Text = "1002"
+        ekran.txtbarkod_no.Text = "8690000010034"
+        Tus(ekran.txtbarkod_no, Keys.Enter)
+        Assert.Equal({"1003", "HAVA FİLTRESİ", "B-01", "12"}, {ekran.txtbarkod_no.Text, ekran.txtstok_Adi.Text, ekran.txtraf_yeri.Text, ekran.txtalisadet.Text})
         ekran.txtmiktar.Text = "2"
         ekran.btnkaydet.PerformClick()
-        Assert.Equal(DBNull.Value, Miktar("61", "BS", "1002"))
+        Assert.Equal(DBNull.Value, Miktar("61", "BS", "1003"))
 
         ekran.txtbelge_no.Text = "B100"
         ekran.btnkaydet.PerformClick()
-        Assert.Equal(2L, Miktar("61", "BS", "1002"))
+        Assert.Equal(2L, Miktar("61", "BS", "1003"))
         Assert.Equal({"", ""}, {ekran.txtbarkod_no.Text, ekran.txtmiktar.Text})
-        ekran.txtbarkod_no.Text = "1002"
+        ekran.txtbarkod_no.Text = "1003"
         ekran.txtmiktar.Text = "3"
         Tus(ekran.txtmiktar, Keys.Enter)
-        Assert.Equal(5L, Miktar("61", "BS", "1002"))
+        Assert.Equal(5L, Miktar("61", "BS", "1003"))
     End Sub
 
     <Fact>
@@ -51,6 +53,13 @@ Public Class IslemTest
     End Sub
 
     <Fact>
+    Public Sub Declining_the_first_data_sync_writes_nothing_and_returns()
+        Dim ekran As Form1 = AnaEkran("8")
+        Assert.Equal({"Devam Etmek İstiyormusunuz?"}, Kutular(Sub() Tus(ekran.btnisemri, Keys.D0), "No"))
+        Assert.Empty(Directory.GetFiles(cihaznogoster.path, "*.sdf"))
+    End Sub
+
+    <Fact>
     Public Sub Stok_calls_no_screen_reaches()
         AnaEkran("63")
         Dim stok As New mysinif.Stok
@@ -71,10 +80,5 @@ Public Class IslemTest
         Dim toplam As New Label With {.Text = "Stok :"}
         stok.stokadetgosterRemote(toplam)
         Assert.Equal("Stok :" & Sunucuda("SELECT COUNT(*) FROM STOK"), toplam.Text)
-
-        Dim satis As New Frm_BankaSatis
-        satis.txtbarkod_no.Text = "8690000010034"
-        satis.GetScanData()
-        Assert.Equal({"1003", "HAVA FİLTRESİ", "B-01", "12"}, {satis.txtbarkod_no.Text, satis.txtstok_Adi.Text, satis.txtraf_yeri.Text, satis.txtalisadet.Text})
     End Sub
 End Class

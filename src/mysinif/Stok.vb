@@ -195,6 +195,10 @@ Public Class Stok
     Public Sub isemridetaygosterRemote(ByVal datagrid1 As DataGrid, ByVal isemri As String)
         Try
             If connRemote.State = ConnectionState.Closed Then connRemote.Open()
+            ' Mono's read-only DataGrid does not follow rows cleared and added under it, and fails
+            ' on a click when it is empty and its table takes new rows: it lets go of the table
+            ' while it is refilled, and the table takes no new rows through it.
+            datagrid1.DataSource = Nothing
             ds1.Clear()
             adpRemote = New SqlClient.SqlDataAdapter("SELECT STOK_KOD_NO, STOK_MIKTAR ISTENEN, VERILEN_MIKTAR AS VERILEN, YEDEK_P_ADI ADI, SIRANO " + _
                                                    "FROM ISEAYRIN " _
@@ -203,6 +207,7 @@ Public Class Stok
             adpRemote.Fill(ds1, "tblisemridetay")
             ' The DataSet holds the rows, so the connection can be closed before binding.
             connRemote.Close()
+            ds1.Tables("tblisemridetay").DefaultView.AllowNew = False
             datagrid1.DataSource = ds1.Tables("tblisemridetay")
 
         Catch ex As Exception
@@ -220,6 +225,10 @@ Public Class Stok
 
         Try
             If connRemote.State = ConnectionState.Closed Then connRemote.Open()
+            ' Mono's read-only DataGrid does not follow rows cleared and added under it, and fails
+            ' on a click when it is empty and its table takes new rows: it lets go of the table
+            ' while it is refilled, and the table takes no new rows through it.
+            datagrid1.DataSource = Nothing
             ds1.Clear()
 
             adpRemote = New SqlClient.SqlDataAdapter("SELECT DISTINCT IS_EMRI_NO ,PLAKA_NO, ARAC_TIP FROM ISEMRI where IS_EMRI_NO like @IS_EMRI_NO + '%' AND ARAC_TIP like @ARAC_TIP + '%'  AND PLAKA_NO like @PLAKA_NO + '%' order by IS_EMRI_NO ", connRemote)
@@ -228,6 +237,7 @@ Public Class Stok
             adpRemote.SelectCommand.Parameters.AddWithValue("@PLAKA_NO", txtplakanoara.Text)
             adpRemote.Fill(ds1, "tblarananstok")
             connRemote.Close()
+            ds1.Tables("tblarananstok").DefaultView.AllowNew = False
             datagrid1.DataSource = ds1.Tables("tblarananstok")
 
         Catch ex As Exception
