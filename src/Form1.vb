@@ -68,7 +68,8 @@ Public Class Form1
                 sqlrda.Dispose()
             End If
         Catch sq1ex As Exception
-            hata.ShowErrors(CType(sq1ex, SqlCeException))
+            If sqlrda IsNot Nothing Then sqlrda.Dispose()
+            hata.ShowErrors(sq1ex)
         End Try
 
     End Sub
@@ -127,7 +128,7 @@ Public Class Form1
                 ip_panel.Visible = True
             End If
         Catch sq1ex As Exception
-            hata.ShowErrors(CType(sq1ex, SqlCeException))
+            hata.ShowErrors(sq1ex)
         End Try
 
     End Sub
@@ -136,9 +137,9 @@ Public Class Form1
     Private Sub rdaolustur()
         Try
             sqlrda = New SqlCeRemoteDataAccess
-            ' The RDA agent is addressed over HTTP on the same host string used for SQL Server,
-            ' including any ",port" suffix.
-            sqlrda.InternetUrl = "http://" & cihaznogoster.serverip & "/SqlCeRemote/sscesa20.dll"
+            ' The RDA agent is addressed over HTTP on the SQL Server's host; a ",port" suffix is
+            ' the SQL Server's port and is left out.
+            sqlrda.InternetUrl = "http://" & Split(cihaznogoster.serverip, ",")(0) & "/SqlCeRemote/sscesa20.dll"
             sqlrda.LocalConnectionString = connstring
         Catch ex As InvalidCastException
             MsgBox(ex.Message)
@@ -148,20 +149,20 @@ Public Class Form1
     Private Sub rdaolusturstok()
         Try
             sqlrdastok = New SqlCeRemoteDataAccess
-            sqlrdastok.InternetUrl = "http://" & cihaznogoster.serverip & "/SqlCeRemote/sscesa20.dll"
+            sqlrdastok.InternetUrl = "http://" & Split(cihaznogoster.serverip, ",")(0) & "/SqlCeRemote/sscesa20.dll"
             sqlrdastok.LocalConnectionString = connstringstok
         Catch ex As Exception
-            hata.ShowErrors(CType(ex, SqlCeException))
+            hata.ShowErrors(ex)
 
         End Try
     End Sub
     Private Sub rdaolusturdurum()
         Try
             sqlrdadurum = New SqlCeRemoteDataAccess
-            sqlrdadurum.InternetUrl = "http://" & cihaznogoster.serverip & "/SqlCeRemote/sscesa20.dll"
+            sqlrdadurum.InternetUrl = "http://" & Split(cihaznogoster.serverip, ",")(0) & "/SqlCeRemote/sscesa20.dll"
             sqlrdadurum.LocalConnectionString = connstringdurum
         Catch ex As Exception
-            hata.ShowErrors(CType(ex, SqlCeException))
+            hata.ShowErrors(ex)
         End Try
     End Sub
     ''' <summary>
@@ -181,14 +182,14 @@ Public Class Form1
             db.LocalConnectionString = baglantiyolu
             db.CreateDatabase()
         Catch ex As Exception
-            hata.ShowErrors(CType(ex, SqlCeException))
+            hata.ShowErrors(ex)
 
         End Try
     End Sub
     ''' <summary>
     ''' Pushes local ISLEMLER and YENIISLEMLER changes, triggers server processing, waits for the
     ''' server status, then pulls fresh copies of both tables into db.sdf. It returns early when the
-    ''' user declines.
+    ''' user declines or the server does not report done in time.
     ''' </summary>
     Sub verilerigonder(ByVal durum2 As Short)
         Try
@@ -218,9 +219,10 @@ Public Class Form1
                     sqlrda.SubmitSql("EXEC SP_SET_MOBILE", rcstring)
                     sqlrda.Dispose()
                     Dim durumgoster As Short
-' Loops until the server reports a nonzero DURUMU, with a 2.5 second pause before each check. The
-' status file is rebuilt on every pass because an RDA Pull creates its local table and cannot pull
-' into one that already exists.
+                    Dim beklemesayisi As Short
+' Loops until the server reports a nonzero DURUMU, with a 2.5 second pause before each check, and
+' gives up after 12 checks (30 seconds). The status file is rebuilt on every pass because an RDA
+' Pull creates its local table and cannot pull into one that already exists.
 bekle:
                     System.Threading.Thread.Sleep(2500)
                     rdaolusturdurum()
@@ -233,12 +235,15 @@ bekle:
                     If conndurum.State = ConnectionState.Closed Then conndurum.Open()
 
                     ' ExecuteScalar returns the first column of the first row, and the value is
-                    ' narrowed to Short. A zero counts as "not ready" and sends control back to
-                    ' bekle.
+                    ' narrowed to Short. A zero, or no row, counts as "not ready" and sends control
+                    ' back to bekle until the checks run out.
                     durumgoster = cmddurum.ExecuteScalar()
                     conndurum.Close()
                     If durumgoster = 0 Then
-                        GoTo bekle
+                        beklemesayisi += 1
+                        If beklemesayisi < 12 Then GoTo bekle
+                        MsgBox("Sunucu yanıt vermedi, veriler alınamadı.")
+                        Exit Sub
                     End If
 
                     ' db.sdf is deleted and recreated here, which discards every locally tracked
@@ -262,6 +267,10 @@ bekle:
                 If System.IO.File.Exists(cihaznogoster.path & "db.sdf") Then verilerigonder(1)
             End If
         Catch ex As Exception
+            ' A failed step lets go of its RDA objects and the status file before the message.
+            If sqlrda IsNot Nothing Then sqlrda.Dispose()
+            If sqlrdadurum IsNot Nothing Then sqlrdadurum.Dispose()
+            conndurum.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -339,7 +348,8 @@ bekle:
                 MsgBox("Stoklar Başarıyla Alındı.")
             End If
         Catch sq1ex As Exception
-            hata.ShowErrors(CType(sq1ex, SqlCeException))
+            If sqlrdastok IsNot Nothing Then sqlrdastok.Dispose()
+            hata.ShowErrors(sq1ex)
         End Try
     End Sub
 
@@ -549,6 +559,7 @@ bekle:
         Catch sql As SqlClient.SqlException
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             DisplaySQLErrors(sql, strSQL)
+            cnUrak.Close()
             Exit Sub
 
         End Try

@@ -87,7 +87,7 @@ Public Class Frm_Isemri
         Dim sipbarkod As String = DataGrid1.Item(selectedrowindex, 0)
 
 
-        If cihaznogoster.isemrino = "" Or DataGrid1.VisibleRowCount = 0 Then
+        If txtbelge_no.Text = "" Or DataGrid1.VisibleRowCount = 0 Then
             MsgBox("Barkod Numarası Seçiniz.")
         Else
             isemri.isemridetaygosterRemote(DataGrid1, txtbelge_no.Text)
@@ -108,6 +108,8 @@ Public Class Frm_Isemri
 
     Private Sub DataGrid1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid1.Click
         Dim selectedrowindex As Integer = DataGrid1.CurrentRowIndex
+        ' Before any lines are loaded, or with none, there is no line to read.
+        If DataGrid1.VisibleRowCount = 0 Then Exit Sub
 
         ' A table style is added only when the grid has none, so TableStyles(0) exists for the
         ' column lookups below. Its mapping name must match the bound DataTable's name for the
@@ -146,6 +148,11 @@ Public Class Frm_Isemri
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim selectedrowindex As Integer = DataGrid1.CurrentRowIndex
+        ' Before any lines are loaded, or with none, there is no line to delete.
+        If DataGrid1.VisibleRowCount = 0 Then
+            MsgBox("İş Emri/Kalem mevcut değil")
+            Exit Sub
+        End If
 
         If DataGrid1.TableStyles.Count = 0 Then
             Dim myDataTable As DataTable = CType(DataGrid1.DataSource, DataTable)

@@ -14,6 +14,13 @@ Public Class AyarlarTest
         Dim bos As New Form1
         Assert.Equal({"Cihaz No ,IP Adresini ve Database Adını Giriniz."}, Kutular(AddressOf bos.Show))
         Assert.True(bos.ip_panel.Visible)
+
+        ' A mistyped merkez.txt: its error is shown. The fixed address, replaced by the first load of
+        ' the run, is put back for this load to replace.
+        File.WriteAllText(BosKlasor() & "merkez.txt", "127.0.0.1;1" & vbLf)
+        cihaznogoster.connMerkez.ConnectionString = Replace(cihaznogoster.connMerkez.ConnectionString, Adres, "203.0.113.10,9422")
+        Dim hatali As New Form1
+        Assert.StartsWith("Keyword not supported", Assert.Single(Kutular(AddressOf hatali.Show)))
     End Sub
 
     <Fact>

@@ -36,6 +36,8 @@ Public Class IsEmriTest
         AnaEkran()
         Dim ekran As New Frm_Isemri
         ekran.Show()
+        Tikla(ekran.DataGrid1)
+        Assert.Equal({"İş Emri/Kalem mevcut değil"}, Kutular(AddressOf ekran.Button3.PerformClick))
         ekran.txtbelge_no.Text = "IE9999"
         Tus(ekran.txtbelge_no, Keys.Enter)
         Application.DoEvents()

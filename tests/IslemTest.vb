@@ -50,6 +50,13 @@ Public Class IslemTest
             Assert.Equal(CLng(Sunucuda("SELECT COUNT(*) FROM ISLEMLER WHERE CIHAZ_NO = @p0", "9")), New SqliteCommand("SELECT COUNT(*) FROM ISLEMLER WHERE CIHAZ_NO = '9'", yerel).ExecuteScalar())
             Assert.Equal(CLng(Sunucuda("SELECT COUNT(*) FROM YENIISLEMLER")), New SqliteCommand("SELECT COUNT(*) FROM YENIISLEMLER", yerel).ExecuteScalar())
         End Using
+
+        Sunucuda("DELETE FROM DURUM")
+        Try
+            Assert.Equal({"Devam Etmek İstiyormusunuz?", "Sunucu yanıt vermedi, veriler alınamadı."}, Kutular(Sub() Tus(ekran.btnisemri, Keys.D0), "Yes"))
+        Finally
+            Sunucuda("INSERT INTO DURUM VALUES (0)")
+        End Try
     End Sub
 
     <Fact>

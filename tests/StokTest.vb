@@ -16,6 +16,8 @@ Public Class StokTest
         Tus(ekran.txtbarkodara, Keys.Enter)
         Assert.Equal("Bulunan Stok :3", ekran.lblstok.Text)
         Assert.Equal({"1001", "1002", "1003"}, Kodlar(ekran.DataGrid1.DataSource))
+        Call New mysinif.Stok().datagridkonumlan(New TextBox With {.Text = "1002"}, ekran.DataGrid1)
+        Assert.Equal(1, ekran.DataGrid1.CurrentRowIndex)
     End Sub
 
     <Fact>

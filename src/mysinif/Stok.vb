@@ -248,8 +248,10 @@ Public Class Stok
 
     Public Sub datagridkonumlan(ByVal textbox1 As TextBox, ByVal datagrid1 As DataGrid)
         ' Find returns the row index in the view's sort order, or -1, in which case only the
-        ' selection is cleared. The index selects the grid row directly, so view and grid must
-        ' list rows in the same order.
+        ' selection is cleared. The index selects the grid row directly, so the view is the
+        ' grid's own table view, sorted on its first column (the code).
+        dv = CType(datagrid1.DataSource, DataTable).DefaultView
+        dv.Sort = dv.Table.Columns(0).ColumnName
         Dim index As Integer = dv.Find(textbox1.Text)
         If index < 0 Then
             datagrid1.UnSelect(datagrid1.CurrentRowIndex)
@@ -268,8 +270,7 @@ Public Class Stok
             secenek = MsgBox("Miktar Sıfırlansın mı?", 4, "Stok Miktar Sıfırla")
             If secenek = 6 Then
                 If connRemote.State = ConnectionState.Closed Then connRemote.Open()
-                ' The row is kept with quantity 0, not deleted. Errors in this method are caught
-                ' and not shown.
+                ' The row is kept with quantity 0, not deleted.
                 cmdRemote = New SqlClient.SqlCommand("UPDATE ISLEMLER SET MIKTAR='0' where STOK_KOD=@STOK_KOD and BELGE_NO=@BELGE_NO and TIP=@TIP and CIHAZ_NO=@CIHAZ_NO ", connRemote)
                 cmdRemote.Parameters.AddWithValue("@STOK_KOD", barkodno & "")
                 cmdRemote.Parameters.AddWithValue("@BELGE_NO", belge_no & "")
@@ -279,6 +280,8 @@ Public Class Stok
                 connRemote.Close()
             End If
         Catch ex As Exception
+            ShowErrors(ex)
+            connRemote.Close()
         End Try
     End Sub
 
@@ -437,7 +440,7 @@ Public Class Stok
             If Not txtbarkod_no.Text = "" Then
                 If connRemote.State = ConnectionState.Closed Then connRemote.Open()
                 Dim siraNo As Short
-                cmdRemote = New SqlClient.SqlCommand("SELECT COALESCE(STOK_KOD,0) AS SIRA  FROM ISLEMLER WHERE TIP = @TIP AND STOK_KOD = @STOK_KOD and BELGE_NO=@BELGE_NO and CIHAZ_NO=@CIHAZ_NO", connRemote)
+                cmdRemote = New SqlClient.SqlCommand("SELECT COALESCE(STOK_KOD,'0') AS SIRA  FROM ISLEMLER WHERE TIP = @TIP AND STOK_KOD = @STOK_KOD and BELGE_NO=@BELGE_NO and CIHAZ_NO=@CIHAZ_NO", connRemote)
                 cmdRemote.Parameters.AddWithValue("@TIP", TIP & "")
                 cmdRemote.Parameters.AddWithValue("@STOK_KOD", txtbarkod_no.Text)
                 cmdRemote.Parameters.AddWithValue("@BELGE_NO", txtbelge_no.Text)
@@ -508,7 +511,7 @@ Public Class Stok
             If Not txtbarkod_no.Text = "" Then
                 If connRemote.State = ConnectionState.Closed Then connRemote.Open()
                 Dim siraNo As Short
-                cmdRemote = New SqlClient.SqlCommand("SELECT COALESCE(STOK_KOD,0) AS SIRA  FROM ISLEMLER WHERE TIP = @TIP AND STOK_KOD = @STOK_KOD and BELGE_NO=@BELGE_NO and CIHAZ_NO=@CIHAZ_NO", connRemote)
+                cmdRemote = New SqlClient.SqlCommand("SELECT COALESCE(STOK_KOD,'0') AS SIRA  FROM ISLEMLER WHERE TIP = @TIP AND STOK_KOD = @STOK_KOD and BELGE_NO=@BELGE_NO and CIHAZ_NO=@CIHAZ_NO", connRemote)
                 cmdRemote.Parameters.AddWithValue("@TIP", TIP & "")
                 cmdRemote.Parameters.AddWithValue("@STOK_KOD", txtbarkod_no.Text)
                 cmdRemote.Parameters.AddWithValue("@BELGE_NO", txtbelge_no.Text)
@@ -666,10 +669,15 @@ Public Class Stok
     End Sub
 
     ''' <summary>
-    ''' For the errors that are not SqlCeException (SqlClient's, a missing row): shows the message.
+    ''' For any error: a SqlCeException goes to the overload above, any other (SqlClient's, a
+    ''' missing row, a file's) shows its message.
     ''' </summary>
     Public Sub ShowErrors(ByVal e As Exception)
-        MessageBox.Show(e.Message)
+        If TypeOf e Is SqlCeException Then
+            ShowErrors(CType(e, SqlCeException))
+        Else
+            MessageBox.Show(e.Message)
+        End If
     End Sub
 End Class
 End Namespace
