@@ -18,7 +18,7 @@ Public Class Alis
     ''' and count boxes.
     ''' </summary>
     Public Sub GetScanData()
-        stokadgoster.Temsaalisgoster(txtbarkod_no, txtstok_Adi, txtraf_yeri, txtalisadet, "AA")
+        stokadgoster.temsaalisgoster(txtbarkod_no, txtstok_Adi, txtraf_yeri, txtalisadet, "AA")
     End Sub
 
     Private Sub Alis_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -60,7 +60,7 @@ Public Class Alis
         ' Enter ends a barcode, whether typed or scanned. Its details are looked up, then quantity
         ' entry follows.
         If Asc(e.KeyChar) = Keys.Enter Then
-            stokadgoster.Temsaalisgoster(txtbarkod_no, txtstok_Adi, txtraf_yeri, txtalisadet, "AA")
+            stokadgoster.temsaalisgoster(txtbarkod_no, txtstok_Adi, txtraf_yeri, txtalisadet, "AA")
             txtmiktar.Focus()
         End If
     End Sub

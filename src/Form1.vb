@@ -67,9 +67,9 @@ Public Class Form1
                 sqlrda.Pull("YENIISLEMLER", "SELECT IENO,STOK_KOD,PLAKA,MODEL,MIKTAR FROM YENIISLEMLER", rcstring, RdaTrackOption.TrackingOn)
                 sqlrda.Dispose()
             End If
-        Catch sq1ex As Exception
+        Catch ex As Exception
             If sqlrda IsNot Nothing Then sqlrda.Dispose()
-            hata.ShowErrors(sq1ex)
+            hata.ShowErrors(ex)
         End Try
 
     End Sub
@@ -127,8 +127,8 @@ Public Class Form1
                 MsgBox("Cihaz No ,IP Adresini ve Database Adını Giriniz.")
                 ip_panel.Visible = True
             End If
-        Catch sq1ex As Exception
-            hata.ShowErrors(sq1ex)
+        Catch ex As Exception
+            hata.ShowErrors(ex)
         End Try
 
     End Sub
@@ -307,8 +307,8 @@ bekle:
     End Sub
 
     Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim baka As New Frm_BankaSatis
-        baka.Show()
+        Dim bankasatis As New Frm_BankaSatis
+        bankasatis.Show()
 
     End Sub
 
@@ -319,8 +319,8 @@ bekle:
 
     Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        Dim say As New Alis
-        say.Show()
+        Dim alisForm As New Alis
+        alisForm.Show()
     End Sub
 
     Private Sub txtcihazno_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -347,9 +347,9 @@ bekle:
                 sqlrdastok.Dispose()
                 MsgBox("Stoklar Başarıyla Alındı.")
             End If
-        Catch sq1ex As Exception
+        Catch ex As Exception
             If sqlrdastok IsNot Nothing Then sqlrdastok.Dispose()
-            hata.ShowErrors(sq1ex)
+            hata.ShowErrors(ex)
         End Try
     End Sub
 
@@ -505,15 +505,15 @@ bekle:
             MessageBox.Show("You are not connected to the network!", "No Connection")
             Exit Sub
         End If
-        Dim cnUrak As SqlClient.SqlConnection
+        Dim cnUzak As SqlClient.SqlConnection
         Dim blnConnectionOpened As Boolean
         Try
-            cnUrak = New SqlClient.SqlConnection
-            With cnUrak
+            cnUzak = New SqlClient.SqlConnection
+            With cnUzak
                 ' Uses the username and password chosen when the server string was loaded or
                 ' saved, not the uid in rcstring.
                 .ConnectionString = "Persist Security Info=False;Integrated Security=False;Server=" & cihaznogoster.serverip & ";initial catalog=" & cihaznogoster.databasename & ";user id=" & cihaznogoster.username & ";password=" & cihaznogoster.password & ";"
-                cnUrak.Open()
+                cnUzak.Open()
             End With
             blnConnectionOpened = True
         Catch ex As SqlClient.SqlException
@@ -531,8 +531,8 @@ bekle:
             cihaznogoster.connMerkez.Open()
             cihaznogoster.connMerkez.Close()
             MessageBox.Show("Merkez makineye erişim sağlandı!")
-        Catch extpanel As SqlClient.SqlException
-            DisplaySQLErrors(extpanel, "Merkez Open")
+        Catch ex As SqlClient.SqlException
+            DisplaySQLErrors(ex, "Merkez Open")
         End Try
 
         'SqlClient.SqlCommand ile kayıt kümesine doldurmak için kullanılacak SQL nesnesi oluşturtulur. 
@@ -542,7 +542,7 @@ bekle:
         Dim dtReport As DataTable
 
         Try
-            sqlCmd = New SqlClient.SqlCommand(strSQL, cnUrak)
+            sqlCmd = New SqlClient.SqlCommand(strSQL, cnUzak)
             sqlCmd.CommandType = CommandType.Text
 
             'SqlDataAdapter aracılığı ile kayıt kümesi oluşturtulur.
@@ -559,7 +559,7 @@ bekle:
         Catch sql As SqlClient.SqlException
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             DisplaySQLErrors(sql, strSQL)
-            cnUrak.Close()
+            cnUzak.Close()
             Exit Sub
 
         End Try
@@ -567,9 +567,9 @@ bekle:
         daReport = Nothing
 
         Try
-            cnUrak.Close()
-        Catch extpanel As Exception
-            DisplaySQLErrors(CType(extpanel, SqlClient.SqlException), "Open")
+            cnUzak.Close()
+        Catch ex As Exception
+            DisplaySQLErrors(CType(ex, SqlClient.SqlException), "Open")
         End Try
 
     End Sub

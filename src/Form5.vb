@@ -35,8 +35,8 @@ Public Class Form5
             If cihaznogoster.isemrino = "" Or Me.DataGrid1.VisibleRowCount = 0 Then
                 MsgBox("İş Emri Numarası Seçiniz.")
             Else
-                Dim sthr As New Frm_Isemri
-                sthr.Show()
+                Dim isemri As New Frm_Isemri
+                isemri.Show()
             End If
         End If
     End Sub
@@ -58,8 +58,8 @@ Public Class Form5
             Else
                 ' The order number and plate are stored before this form is created, since it is
                 ' given no arguments.
-                Dim src As New Frm_Isemri
-                src.Show()
+                Dim isemri As New Frm_Isemri
+                isemri.Show()
             End If
         End If
     End Sub

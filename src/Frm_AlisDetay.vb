@@ -45,7 +45,7 @@ Partial Public Class Frm_AlisDetay
 #Region "Bir Alış Faturasını Sil"
     Private Sub btnalissil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnalissil.Click
         Dim alisfaturano, alisbarkodno As String
-        Dim button As String
+        Dim cevap As String
         Dim index As Integer
         index = Me.DataGrid1.CurrentRowIndex
 
@@ -65,8 +65,8 @@ Partial Public Class Frm_AlisDetay
                 Dim baslik As String = "Stok Sil"
                 ' Style 4 shows Yes and No buttons. The result is held in a String, so the check
                 ' against vbYes relies on VB's implicit conversion.
-                button = MsgBox(mesajik, 4, baslik)
-                If button = vbYes Then
+                cevap = MsgBox(mesajik, 4, baslik)
+                If cevap = vbYes Then
                     Return
                 End If
             End If

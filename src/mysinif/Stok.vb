@@ -130,60 +130,60 @@ Public Class Stok
     ''' procedure, then read the answer. An empty organisation falls back to "OM", and an empty
     ''' stock code skips all three steps.
     ''' </summary>
-    Public Sub MerkezStokSorgula(ByVal datagridzz As DataGrid, ByVal Organizasyonzz As String, ByVal StokKodzz As String)
+    Public Sub MerkezStokSorgula(ByVal datagrid1 As DataGrid, ByVal Organizasyon As String, ByVal StokKod As String)
         ' Holds the label of the last step reached and is shown after the error, so each label
         ' covers the statements up to the next assignment.
-        Dim TextMeActivity As String
+        Dim adim As String
         Try
-            TextMeActivity = "Set Org."
-            If Organizasyonzz = "" Then
-                Organizasyonzz = "OM"
+            adim = "Set Org."
+            If Organizasyon = "" Then
+                Organizasyon = "OM"
             End If
-            If StokKodzz <> "" Then
-                TextMeActivity = "Conn close"
+            If StokKod <> "" Then
+                adim = "Conn close"
                 cihaznogoster.connMerkez.Close()
                 cihaznogoster.connMerkez.Open()
 
-                TextMeActivity = "Conn open"
+                adim = "Conn open"
                 cmdRemote = New SqlClient.SqlCommand("EXEC SP_STOKMIK_REQTEMP @STOK_KOD , @BAYI_KOD ,  'Y' , @ORG_KOD", cihaznogoster.connMerkez)
 
                 cmdRemote.Parameters.Clear()
                 cmdRemote.Parameters.Add("@STOK_KOD", SqlDbType.Char)
                 cmdRemote.Parameters.Add("@BAYI_KOD", SqlDbType.Char)
                 cmdRemote.Parameters.Add("@ORG_KOD", SqlDbType.Char)
-                cmdRemote.Parameters("@STOK_KOD").Value = StokKodzz
+                cmdRemote.Parameters("@STOK_KOD").Value = StokKod
                 cmdRemote.Parameters("@BAYI_KOD").Value = "0000000000"
-                cmdRemote.Parameters("@ORG_KOD").Value = Organizasyonzz
+                cmdRemote.Parameters("@ORG_KOD").Value = Organizasyon
 
                 cmdRemote.ExecuteNonQuery()
 
-                TextMeActivity = "Stok Sorgula Hazırla"
+                adim = "Stok Sorgula Hazırla"
                 cmdRemote = New SqlClient.SqlCommand("EXEC SP_STOKMIK_REQ_WAIT", cihaznogoster.connMerkez)
                 cmdRemote.Parameters.Clear()
                 cmdRemote.ExecuteNonQuery()
 
-                TextMeActivity = "Stok Sorgula Bekle"
+                adim = "Stok Sorgula Bekle"
                 dt1.Clear()
                 ' Reads the answer for the same stock code; the organisation goes in as @ORG_TIP.
                 adpRemote = New SqlClient.SqlDataAdapter("EXEC SP_GET_STOKMIK @STOK_KOD , 'ZZ' , @ORG_TIP ", cihaznogoster.connMerkez)
                 adpRemote.SelectCommand.Parameters.Clear()
                 adpRemote.SelectCommand.Parameters.Add("@STOK_KOD", SqlDbType.Char)
                 adpRemote.SelectCommand.Parameters.Add("@ORG_TIP", SqlDbType.Char)
-                adpRemote.SelectCommand.Parameters("@STOK_KOD").Value = StokKodzz
-                adpRemote.SelectCommand.Parameters("@ORG_TIP").Value = Organizasyonzz
+                adpRemote.SelectCommand.Parameters("@STOK_KOD").Value = StokKod
+                adpRemote.SelectCommand.Parameters("@ORG_TIP").Value = Organizasyon
                 adpRemote.Fill(dt1)
 
-                TextMeActivity = "Stok Sorgula Cevap"
+                adim = "Stok Sorgula Cevap"
                 ' dt1 is shared with the other lookups, so a later lookup clears this grid.
-                datagridzz.DataSource = dt1
+                datagrid1.DataSource = dt1
 
             End If
             cihaznogoster.connMerkez.Close()
         Catch ex As Exception
             cihaznogoster.connMerkez.Close()
             ShowErrors(ex)
-            If TextMeActivity <> "" Then
-                MessageBox.Show(TextMeActivity)
+            If adim <> "" Then
+                MessageBox.Show(adim)
             End If
         End Try
     End Sub
@@ -301,15 +301,15 @@ Public Class Stok
                 cmdRemote.Parameters.AddWithValue("@STOK_KOD", txtbarkod_no.Text)
                 cmdRemote.Parameters.AddWithValue("@CIHAZ_NO", cihaznogoster.cihazno & "")
                 If connRemote.State = ConnectionState.Closed Then connRemote.Open()
-                Dim packageLine As String
-                packageLine = cmdRemote.ExecuteScalar
+                Dim satirsayisi As String
+                satirsayisi = cmdRemote.ExecuteScalar
 
                 ' The shelf clause is added only for a non-empty box, so scanning without a shelf
                 ' keeps the stored RAF_YERI. The @RAF_YERI parameter is added in both cases.
                 If txtraf_Yeri.Text <> "" Then
                     rafyeriekle = " , RAF_YERI=@RAF_YERI"
                 End If
-                If packageLine = 1 Then
+                If satirsayisi = 1 Then
                     ' An empty quantity counts one scan as +1.
                     If txtmiktar.Text = "" Then
                         cmdRemote = New SqlClient.SqlCommand("UPDATE ISLEMLER SET MIKTAR=MIKTAR+1" & rafyeriekle & " where STOK_KOD=@STOK_KOD and TIP='SS' and CIHAZ_NO=@CIHAZ_NO", connRemote)
@@ -326,7 +326,7 @@ Public Class Stok
                         cmdRemote.Parameters.AddWithValue("@CIHAZ_NO", cihaznogoster.cihazno & "")
                         cmdRemote.ExecuteNonQuery()
                     End If
-                ElseIf packageLine = 0 Then
+                ElseIf satirsayisi = 0 Then
                     Dim SiraNo As Short
                     ' The connection is still open from the count query, which siranoalRemote
                     ' needs.
@@ -445,11 +445,11 @@ Public Class Stok
                 cmdRemote.Parameters.AddWithValue("@STOK_KOD", txtbarkod_no.Text)
                 cmdRemote.Parameters.AddWithValue("@BELGE_NO", txtbelge_no.Text)
                 cmdRemote.Parameters.AddWithValue("@CIHAZ_NO", cihaznogoster.cihazno & "")
-                Dim packageLine As String
-                packageLine = cmdRemote.ExecuteScalar
+                Dim mevcutkod As String
+                mevcutkod = cmdRemote.ExecuteScalar
                 ' ExecuteScalar gives Nothing when no row matches this type, code, document and
                 ' device. Any match means the quantity is added to the existing row instead.
-                If packageLine Is Nothing Then
+                If mevcutkod Is Nothing Then
                     ' Comparing with Nothing is also true for an empty box, so a new line entered
                     ' without a quantity starts at 1.
                     If txtmiktar.Text = Nothing Then
@@ -466,7 +466,7 @@ Public Class Stok
                     cmdRemote.Parameters.AddWithValue("@MIKTAR", txtmiktar.Text)
                     cmdRemote.Parameters.AddWithValue("@CIHAZ_NO", cihaznogoster.cihazno & "")
                     cmdRemote.ExecuteNonQuery()
-                ElseIf Not packageLine Is Nothing Then
+                ElseIf Not mevcutkod Is Nothing Then
                     If txtmiktar.Text = "" Then
                         cmdRemote = New SqlClient.SqlCommand("UPDATE ISLEMLER SET MIKTAR=MIKTAR+1 where STOK_KOD=@STOK_KOD and TIP=@TIP and BELGE_NO=@BELGE_NO and CIHAZ_NO=@CIHAZ_NO", connRemote)
                         cmdRemote.Parameters.AddWithValue("@STOK_KOD", txtbarkod_no.Text)
@@ -516,11 +516,11 @@ Public Class Stok
                 cmdRemote.Parameters.AddWithValue("@STOK_KOD", txtbarkod_no.Text)
                 cmdRemote.Parameters.AddWithValue("@BELGE_NO", txtbelge_no.Text)
                 cmdRemote.Parameters.AddWithValue("@CIHAZ_NO", cihaznogoster.cihazno & "")
-                Dim packageLine As String
-                packageLine = cmdRemote.ExecuteScalar
+                Dim mevcutkod As String
+                mevcutkod = cmdRemote.ExecuteScalar
                 connRemote.Close()
 
-                If packageLine Is Nothing Then
+                If mevcutkod Is Nothing Then
                     If connRemote.State = ConnectionState.Closed Then connRemote.Open()
                     siraNo = siranoalRemote()
                     cmdRemote = New SqlClient.SqlCommand("INSERT INTO ISLEMLER (SIRA_NO,TIP,BELGE_NO,STOK_KOD,MIKTAR,TARIH,CIHAZ_NO)" _
@@ -537,7 +537,7 @@ Public Class Stok
                     txtbarkod_no.Text = Nothing
                     txtmiktar.Text = Nothing
                     txtbarkod_no.Focus()
-                ElseIf Not packageLine Is Nothing Then
+                ElseIf Not mevcutkod Is Nothing Then
                     If txtmiktar.Text = "" Then
                         If connRemote.State = ConnectionState.Closed Then connRemote.Open()
                         cmdRemote = New SqlClient.SqlCommand("UPDATE ISLEMLER SET MIKTAR=MIKTAR+1 where STOK_KOD=@STOK_KOD and TIP=@TIP and BELGE_NO=@BELGE_NO and CIHAZ_NO=@CIHAZ_NO", connRemote)
