@@ -34,13 +34,6 @@ Public Class Alis
         Else
             txtbarkod_no.Focus()
         End If
-
-
-        Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
-        Me.WindowState = FormWindowState.Maximized
-        Me.ControlBox = False
-
-
         txtbelge_no.Text = alisfaturano
     End Sub
 

@@ -176,8 +176,6 @@ Public Class Form1
             If System.IO.File.Exists(databaseadi) Then
                 System.IO.File.Delete(databaseadi)
             End If
-            Dim cnMerkez As New SqlCeConnection
-            cnMerkez.ConnectionString = baglantiyolu
             Dim db As New SqlCeEngine
             db.LocalConnectionString = baglantiyolu
             db.CreateDatabase()
@@ -196,7 +194,7 @@ Public Class Form1
             If System.IO.File.Exists(cihaznogoster.path & "db.sdf") Then
 
                 Dim cevap As String
-                ' A durum2 of 1 means the call came from the recursive path above, so the user is
+                ' A durum2 of 1 means the call came from the second pass below, so the user is
                 ' not asked again.
                 If durum2 <> 1 Then
                     cevap = MsgBox("Devam Etmek İstiyormusunuz?", 4, "Veri Senkronizasyonu")
@@ -263,7 +261,6 @@ bekle:
                 ' the method then calls itself with 1 so the second pass skips the confirmation;
                 ' when the user declined the pull there is no db.sdf and the sync ends here.
                 verilerial()
-                durum2 = 1
                 If System.IO.File.Exists(cihaznogoster.path & "db.sdf") Then verilerigonder(1)
             End If
         Catch ex As Exception

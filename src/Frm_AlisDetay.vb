@@ -61,11 +61,9 @@ Partial Public Class Frm_AlisDetay
             If cihaznogoster.alisfaturano = "" Or Me.DataGrid1.VisibleRowCount = 0 Then
                 MsgBox("Fatura Numarası Seçiniz.")
             Else
-                Dim mesajik As String = "Silmek İstiyormusunuz.?"
-                Dim baslik As String = "Stok Sil"
                 ' Style 4 shows Yes and No buttons. The result is held in a String, so the check
                 ' against vbYes relies on VB's implicit conversion.
-                cevap = MsgBox(mesajik, 4, baslik)
+                cevap = MsgBox("Silmek İstiyormusunuz.?", 4, "Stok Sil")
                 If cevap = vbYes Then
                     Return
                 End If

@@ -77,14 +77,10 @@ Public Class Frm_Isemri
 
     Private Sub btnmiktarsifirla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnmiktarsifirla.Click
 
-        Dim selectedrowindex As Integer = DataGrid1.CurrentRowIndex
-        Dim vr As Integer
-        vr = DataGrid1.VisibleRowCount
-        ' Stops before reading a cell when the grid shows no rows.
-        If vr = 0 Then
+        ' Stops when the grid shows no rows.
+        If DataGrid1.VisibleRowCount = 0 Then
             Exit Sub
         End If
-        Dim sipbarkod As String = DataGrid1.Item(selectedrowindex, 0)
 
 
         If txtbelge_no.Text = "" Or DataGrid1.VisibleRowCount = 0 Then
@@ -142,8 +138,7 @@ Public Class Frm_Isemri
                 Return columnNumber
             End If
         Next
-        columnNumber = -1
-        Return columnNumber
+        Return -1
     End Function
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click

@@ -32,9 +32,7 @@ Public Class Stok
         cmdRemote = New SqlClient.SqlCommand("Select COALESCE(MAX(SIRA_NO)+1,1) FROM ISLEMLER where  CIHAZ_NO=@CIHAZ_NO", connRemote)
         cmdRemote.Parameters.AddWithValue("@CIHAZ_NO", cihaznogoster.cihazno & "")
 
-        Dim NewOrderID As Object
-        NewOrderID = cmdRemote.ExecuteScalar
-        Return NewOrderID
+        Return cmdRemote.ExecuteScalar
     End Function
 
     Public Sub stokgosterRemote(ByVal datagrid1 As DataGrid, ByVal lblstok As Label, ByVal txtbarkodara As TextBox)
@@ -80,7 +78,7 @@ Public Class Stok
                 cmdRemote.Parameters.Add("@MIKTAR", SqlDbType.Int)
                 cmdRemote.Parameters("@ISEMRI").Value = Isemri
                 cmdRemote.Parameters("@STOK_KOD").Value = StokKod
-                cmdRemote.Parameters("@MIKTAR").Value = Miktar * 1.0
+                cmdRemote.Parameters("@MIKTAR").Value = Miktar
 
                 Dim dr As SqlClient.SqlDataReader = cmdRemote.ExecuteReader
                 ' With no result row, dr(0) throws and the catch handles it.
@@ -111,7 +109,7 @@ Public Class Stok
                 cmdRemote.Parameters.Add("@SIRANO", SqlDbType.Int)
                 cmdRemote.Parameters("@ISEMRI").Value = Isemri
                 cmdRemote.Parameters("@STOK_KOD").Value = StokKod
-                cmdRemote.Parameters("@SIRANO").Value = SiraNo * 1.0
+                cmdRemote.Parameters("@SIRANO").Value = SiraNo
 
                 Dim dr As SqlClient.SqlDataReader = cmdRemote.ExecuteReader
                 dr.Read()
