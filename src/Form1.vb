@@ -55,7 +55,7 @@ Public Class Form1
     Sub verilerial()
         Try
             Dim cevap As String
-            cevap = MsgBox("Devam Etmek İstiyormusunuz?", 4, "Verileri IxsaTor'tan Al")
+            cevap = MsgBox("Devam Etmek İstiyormusunuz?", MsgBoxStyle.YesNo, "Verileri IxsaTor'tan Al")
 
             If cevap = vbYes Then
                 rdaolustur()
@@ -197,7 +197,7 @@ Public Class Form1
                 ' A durum2 of 1 means the call came from the second pass below, so the user is
                 ' not asked again.
                 If durum2 <> 1 Then
-                    cevap = MsgBox("Devam Etmek İstiyormusunuz?", 4, "Veri Senkronizasyonu")
+                    cevap = MsgBox("Devam Etmek İstiyormusunuz?", MsgBoxStyle.YesNo, "Veri Senkronizasyonu")
                 Else
                     cevap = vbYes
                 End If
@@ -334,7 +334,7 @@ bekle:
         gizle()
         Try
             Dim cevap As String
-            cevap = MsgBox("Devam Etmek İstiyormusunuz?", 4, "Stokları IxsaTor'tan Al")
+            cevap = MsgBox("Devam Etmek İstiyormusunuz?", MsgBoxStyle.YesNo, "Stokları IxsaTor'tan Al")
 
             If cevap = vbYes Then
                 rdaolusturstok()
@@ -381,20 +381,19 @@ bekle:
     End Sub
 
     Private Sub Form1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp, btnisemri.KeyUp, Button4.KeyUp, Button5.KeyUp, Button3.KeyUp, Button6.KeyUp
-        ' Key codes 48–51 are the digit keys 0–3 on the main keypad.
-        If e.KeyValue = 49 Then
+        If e.KeyValue = Keys.D1 Then
             Dim frm As New Form5
             frm.Show()
         End If
-        If e.KeyValue = 50 Then
+        If e.KeyValue = Keys.D2 Then
             Dim frm As New Frm_Yenialis
             frm.Show()
         End If
-        If e.KeyValue = 51 Then
+        If e.KeyValue = Keys.D3 Then
             Dim frm As New Frm_BankaSatis
             frm.Show()
         End If
-        If e.KeyValue = 48 Then
+        If e.KeyValue = Keys.D0 Then
             verilerigonder(0)
         End If
     End Sub
@@ -403,7 +402,7 @@ bekle:
         Dim path As String = "db.sdf"
         Dim path2 As String = "dbdurum.sdf"
         ' Only db.sdf and dbdurum.sdf are deleted. dbstok.sdf and the settings files are kept.
-        cevap = MsgBox("Dikkat! Yaptığınız İşlemler Silinecek", 4, "Databaseleri Sil")
+        cevap = MsgBox("Dikkat! Yaptığınız İşlemler Silinecek", MsgBoxStyle.YesNo, "Databaseleri Sil")
         If cevap = vbYes Then
 
             path = cihaznogoster.path & path

@@ -36,7 +36,7 @@ Public Class Form3
 
     Private Sub txtbarkod_no_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtbarkod_no.KeyPress
         Try
-            If Asc(e.KeyChar) = 13 Then
+            If Asc(e.KeyChar) = Keys.Enter Then
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message & " * " & Asc(e.KeyChar).ToString)
@@ -45,7 +45,7 @@ Public Class Form3
         
         ' Enter in the barcode box moves to the quantity box before the lookup. A lookup error is
         ' ignored, so the focus move and the shelf check still happen.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             txtmiktar.Focus()
             Try
                 islemler.temsaalisgoster(txtbarkod_no, txtstok_Adi, txtraf_yeri, txtstokadet, "SS")
@@ -60,7 +60,7 @@ Public Class Form3
 
     Private Sub txtmiktar_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtmiktar.KeyPress
 
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             islemler.barkodkaydet(txtbarkod_no, txtmiktar, txtraf_yeri)
             txtbarkod_no.Text = ""
             txtmiktar.Text = ""
@@ -110,7 +110,7 @@ Public Class Form3
 
 
     Private Sub txtrafyerioku_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtrafyerioku.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             txtbarkod_no.Focus()
         End If
     End Sub

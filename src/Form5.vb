@@ -65,13 +65,13 @@ Public Class Form5
     End Sub
 
     Private Sub txtmodelnoara_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtmodelnoara.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             goruntule.isemriaraRemote(txtisemrinoara, txtplakanoara, txtmodelnoara, DataGrid1)
         End If
     End Sub
 
     Private Sub txtisemrinoara_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtisemrinoara.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             goruntule.isemriaraRemote(txtisemrinoara, txtplakanoara, txtmodelnoara, DataGrid1)
         End If
         Me.txtisemrinoara.Focus()
@@ -85,7 +85,7 @@ Public Class Form5
     End Sub
 
     Private Sub txtplakanoara_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtplakanoara.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             goruntule.isemriaraRemote(txtisemrinoara, txtplakanoara, txtmodelnoara, DataGrid1)
         End If
     End Sub

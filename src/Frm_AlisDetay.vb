@@ -34,8 +34,7 @@ Partial Public Class Frm_AlisDetay
 
 #Region "Kısa yoldan alış detayı görüntüleme"
     Private Sub txtalisbarkodara_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtalisbarkodara.KeyPress
-        ' Character 13 is the carriage return that Enter sends.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
 
         End If
 
@@ -61,9 +60,9 @@ Partial Public Class Frm_AlisDetay
             If cihaznogoster.alisfaturano = "" Or Me.DataGrid1.VisibleRowCount = 0 Then
                 MsgBox("Fatura Numarası Seçiniz.")
             Else
-                ' Style 4 shows Yes and No buttons. The result is held in a String, so the check
-                ' against vbYes relies on VB's implicit conversion.
-                cevap = MsgBox("Silmek İstiyormusunuz.?", 4, "Stok Sil")
+                ' The result is held in a String, so the check against vbYes relies on VB's implicit
+                ' conversion.
+                cevap = MsgBox("Silmek İstiyormusunuz.?", MsgBoxStyle.YesNo, "Stok Sil")
                 If cevap = vbYes Then
                     Return
                 End If

@@ -32,19 +32,18 @@ Public Class Frm_SatisFisivb
         Me.Close()
     End Sub
     Private Sub txtbelge_no_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtbelge_no.KeyPress
-        ' Character 13 is Enter; it moves focus from document number to barcode, then to
-        ' quantity.
-        If Asc(e.KeyChar) = 13 Then
+        ' Enter moves focus from document number to barcode, then to quantity.
+        If Asc(e.KeyChar) = Keys.Enter Then
             txtbarkod_no.Focus()
         End If
     End Sub
     Private Sub txtmiktar_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtmiktar.KeyPress
-        If Asc(e.KeyChar) = 13 AndAlso (txtbelge_no.Text <> "" And txtbarkod_no.Text <> "") Then
+        If Asc(e.KeyChar) = Keys.Enter AndAlso (txtbelge_no.Text <> "" And txtbarkod_no.Text <> "") Then
         End If
     End Sub
 
     Private Sub txtbarkod_no_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtbarkod_no.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             txtmiktar.Focus()
         End If
     End Sub

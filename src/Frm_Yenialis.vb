@@ -75,7 +75,7 @@ Partial Public Class Frm_Yenialis
         frmYeniAl.Show()
     End Sub
     Private Sub txtfaturanoara_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtfaturanoara.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
         End If
     End Sub
 

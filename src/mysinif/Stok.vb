@@ -263,10 +263,9 @@ Public Class Stok
     Public Sub islemsifirlaRemote(ByVal barkodno As String, ByVal TIP As String, ByVal belge_no As String)
         Dim secenek As String
         Try
-            ' 4 asks with Yes/No buttons and 6 is the Yes answer; any other answer leaves the data
-            ' unchanged.
-            secenek = MsgBox("Miktar Sıfırlansın mı?", 4, "Stok Miktar Sıfırla")
-            If secenek = 6 Then
+            ' Any answer but Yes leaves the data unchanged.
+            secenek = MsgBox("Miktar Sıfırlansın mı?", MsgBoxStyle.YesNo, "Stok Miktar Sıfırla")
+            If secenek = vbYes Then
                 If connRemote.State = ConnectionState.Closed Then connRemote.Open()
                 ' The row is kept with quantity 0, not deleted.
                 cmdRemote = New SqlClient.SqlCommand("UPDATE ISLEMLER SET MIKTAR='0' where STOK_KOD=@STOK_KOD and BELGE_NO=@BELGE_NO and TIP=@TIP and CIHAZ_NO=@CIHAZ_NO ", connRemote)
